@@ -1,0 +1,154 @@
+Imports IWeb_Connector
+
+''' <summary>
+''' The jobs of the IWeb Connector window, its boxes filled and its buttons clicked as a user
+''' would, against the stand-in IWeb web service.
+''' </summary>
+<Collection("IWebServer")>
+Public Class IWebFormTests
+    Private ReadOnly Server As IWebServerFixture
+
+    Public Sub New(ByVal Server As IWebServerFixture)
+        Me.Server = Server
+    End Sub
+
+    ''' <summary>
+    ''' Shows the window at the stand-in's site, on the tab of the given page: a button on
+    ''' another tab cannot be clicked.
+    ''' </summary>
+    Private Function OpenWindow(ByVal Tab As String) As IWeb_Form
+        Dim Window As New IWeb_Form
+        Window.Show()
+        Window.txtWebsite.Text = Server.Website
+        Window.TabControl1.SelectTab(Tab)
+        Return Window
+    End Function
+
+    <Fact>
+    Public Sub WindowOpensWithTheSiteOfItsBoxes()
+        Using Window As IWeb_Form = OpenWindow("Basic")
+            Assert.True(Window.Visible)
+            Assert.Equal("IWeb Connector", Window.Text)
+            Assert.Equal(Server.Website & "/DesktopModules/IWeb/webservice.asmx", Window.WebserviceURL)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GetUsernameShowsTheUserOnlyForTheRightPassword()
+        Using Window As IWeb_Form = OpenWindow("Basic")
+            Window.btnGetUsername.PerformClick()
+            Assert.Equal("Test", Window.lblGetUserName.Text)
+
+            Window.txtPassword.Text = "wrong"
+            Window.btnGetUsername.PerformClick()
+            Assert.Equal("", Window.lblGetUserName.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GetUsernameWithAnEncryptedPassword()
+        Using Window As IWeb_Form = OpenWindow("Basic")
+            Window.chkEncrypted.Checked = True
+            Window.btnGetUsername.PerformClick()
+            Assert.Equal("Test", Window.lblGetUserName.Text)
+
+            ' The site decrypts with its own key, so a password encrypted with another fails.
+            Window.txtKey.Text = "otherkey"
+            Window.btnGetUsername.PerformClick()
+            Assert.Equal("", Window.lblGetUserName.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GetVersionAsksTheAddressInTheSettings()
+        Using Window As IWeb_Form = OpenWindow("Basic")
+            Window.btnGetVersion.PerformClick()
+            Assert.Equal("Version: 01.01.00 (10100)", Window.lblGetVersion.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckVersionSaysTheServerIsCorrect()
+        Using Window As IWeb_Form = OpenWindow("Basic")
+            Assert.Equal("The IWeb version on the server is correct", ClickAndReadMessageBox(Window.btnCheckVersion))
+        End Using
+        Assert.False(IWebVersion.CheckVersion(10101))
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the button and returns the text of the message box it shows, closing the box.
+    ''' </summary>
+    Private Function ClickAndReadMessageBox(ByVal Button As Button) As String
+        Dim Message As String = Nothing
+        Dim Timer As New Timer With {.Interval = 100}
+        AddHandler Timer.Tick, Sub()
+                                   For Each Box As Form In Application.OpenForms
+                                       If Box.GetType().Name = "MessageBoxForm" Then
+                                           Message = CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Box))
+                                           Timer.Stop()
+                                           Box.Close()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        Timer.Start()
+        Button.PerformClick()
+        Timer.Dispose()
+        Return Message
+    End Function
+
+    <Fact>
+    Public Sub PortalsOnServerListsOneLineAPortal()
+        Using Window As IWeb_Form = OpenWindow("Basic")
+            Window.btnPortals.PerformClick()
+            Assert.Equal("0 [IWeb Site]" & vbCrLf & "1 [Shop]" & vbCrLf, Window.lblPortals.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EncryptAndUnEncryptGoBothWays()
+        Using Window As IWeb_Form = OpenWindow("Encryption")
+            Window.TextBox1.Text = "Hello IWeb + friends"
+            Window.btnEncrypt.PerformClick()
+            ' The service encrypts as the client's own IWebEncryption does.
+            Assert.Equal(New IWebEncryption().Encryption("Hello IWeb + friends", "mykey"), Window.TextBox2.Text)
+
+            Window.TextBox1.Text = Window.TextBox2.Text
+            Window.btnUnEncrypt.PerformClick()
+            Assert.Equal("Hello IWeb + friends", Window.TextBox2.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnEncryptOfPlainTextShowsTheError()
+        Using Window As IWeb_Form = OpenWindow("Encryption")
+            Window.TextBox1.Text = "not cipher text!"
+            Window.btnUnEncrypt.PerformClick()
+            Assert.Contains("Base-64", Window.TextBox2.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GetUsersFillsTheGrid()
+        Using Window As IWeb_Form = OpenWindow("Users")
+            Window.btnGetUsers.PerformClick()
+            Assert.Equal(3, Window.DataGridView1.Rows.Count)
+            Assert.Equal("Test", Window.DataGridView1.Rows(0).Cells(1).Value)
+            Assert.Equal("test@example.com", Window.DataGridView1.Rows(0).Cells(5).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditingACellUpdatesTheUser()
+        Using Window As IWeb_Form = OpenWindow("Users")
+            Window.btnGetUsers.PerformClick()
+            Window.DataGridView1.CurrentCell = Window.DataGridView1.Rows(2).Cells(2)
+            Window.DataGridView1.BeginEdit(True)
+            Window.DataGridView1.EditingControl.Text = "Johnny Smith"
+            Window.DataGridView1.EndEdit()
+
+            Window.btnGetUsers.PerformClick()
+            Assert.Equal("Johnny Smith", Window.DataGridView1.Rows(2).Cells(2).Value)
+        End Using
+    End Sub
+End Class
