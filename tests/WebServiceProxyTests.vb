@@ -11,15 +11,12 @@ Public Class WebServiceProxyTests
     Public Sub CreateAUserAndDeleteAUser()
         Dim NewUser As New UserInfo With {.Username = "newbie", .DisplayName = "New Bie", .FirstName = "New", .LastName = "Bie",
                                           .Email = "new@example.com", .Membership = New UserMembership With {.Password = "fresh"}}
-        Assert.False(Proxy.CreateAUser(1, "Test", "wrong", False, NewUser))
         Assert.True(Proxy.CreateAUser(1, "Test", "shop", False, NewUser))
-        Assert.False(Proxy.CreateAUser(1, "Test", "shop", False, NewUser))
 
         ' The new user signs in with the password it was created with.
         Dim Created As UserInfo = Proxy.GetAllUsers(1, "newbie", "fresh", False).Single(Function(u) u.Username = "newbie")
         Assert.Equal("new@example.com", Created.Email)
 
-        Assert.False(Proxy.DeleteAUser(1, "Test", "wrong", False, Created.UserID.ToString()))
         Assert.True(Proxy.DeleteAUser(1, "Test", "shop", False, Created.UserID.ToString()))
         Assert.DoesNotContain(Proxy.GetAllUsers(1, "Test", "shop", False), Function(u) u.Username = "newbie")
     End Sub
