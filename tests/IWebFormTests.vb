@@ -42,6 +42,11 @@ Public Class IWebFormTests
             Window.txtPassword.Text = "wrong"
             Window.btnGetUsername.PerformClick()
             Assert.Equal("", Window.lblGetUserName.Text)
+
+            ' A website with no service shows the error instead of ending the program.
+            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Window.btnGetUsername.PerformClick()
+            Assert.NotEqual("", Window.lblGetUserName.Text)
         End Using
     End Sub
 
@@ -73,6 +78,17 @@ Public Class IWebFormTests
             Assert.Equal("The IWeb version on the server is correct", ClickAndReadMessageBox(Window.btnCheckVersion))
         End Using
         Assert.False(IWebVersion.CheckVersion(10101))
+
+        ' With no service at the address in the settings, the message is the error.
+        Dim Address As Object = IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService")
+        IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = "http://localhost:1/DotNetNuke_IWeb/DesktopModules/IWeb/webservice.asmx"
+        Try
+            Using Window As IWeb_Form = OpenWindow("Basic")
+                Assert.DoesNotContain("The IWeb version", ClickAndReadMessageBox(Window.btnCheckVersion))
+            End Using
+        Finally
+            IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = Address
+        End Try
     End Sub
 
     ''' <summary>
@@ -149,6 +165,22 @@ Public Class IWebFormTests
 
             Window.btnGetUsers.PerformClick()
             Assert.Equal("Johnny Smith", Window.DataGridView1.Rows(2).Cells(2).Value)
+        End Using
+
+        ' A user made with no display name can be edited too.
+        Assert.True(New IWeb.WebService().CreateAUser(1, "Test", "shop", False, New IWeb.UserInfo With {.Username = "bare", .Membership = New IWeb.UserMembership With {.Password = "bare"}}))
+        Using Window As IWeb_Form = OpenWindow("Users")
+            Window.txtPortal.Text = "1"
+            Window.txtPassword.Text = "shop"
+            Window.btnGetUsers.PerformClick()
+            Dim Row As Integer = Window.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(1).Value) = "bare").Index
+            Window.DataGridView1.CurrentCell = Window.DataGridView1.Rows(Row).Cells(3)
+            Window.DataGridView1.BeginEdit(True)
+            Window.DataGridView1.EditingControl.Text = "Barry"
+            Window.DataGridView1.EndEdit()
+
+            Window.btnGetUsers.PerformClick()
+            Assert.Equal("Barry", Window.DataGridView1.Rows(Row).Cells(3).Value)
         End Using
     End Sub
 End Class

@@ -37,8 +37,12 @@ Public Class IWeb_Form
     Private Sub btnGetUsername_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetUsername.Click
         IWeb.Url = WebserviceURL
         Dim Response As String = ""
-        Response = IWeb.GetUserName(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked)
-        lblGetUserName.Text = Response
+        Try
+            Response = IWeb.GetUserName(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked)
+            lblGetUserName.Text = Response
+        Catch ex As Exception
+            lblGetUserName.Text = ex.Message
+        End Try
     End Sub
 
     Private Sub btnEncrypt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEncrypt.Click
@@ -99,11 +103,15 @@ Public Class IWeb_Form
         End Try
     End Sub
     Private Sub btnCheckVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckVersion.Click
-        If IWebVersion.CheckVersion(10100) Then
-            MessageBox.Show("The IWeb version on the server is correct")
-        Else
-            MessageBox.Show("The IWeb version on the server is too low")
-        End If
+        Try
+            If IWebVersion.CheckVersion(10100) Then
+                MessageBox.Show("The IWeb version on the server is correct")
+            Else
+                MessageBox.Show("The IWeb version on the server is too low")
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Private Sub btnGetUsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetUsers.Click
@@ -133,14 +141,13 @@ Public Class IWeb_Form
                 ' This update's one record
                 Dim UserData As New IWeb_Connector.IWeb.UserInfo
                 ' Cells are read by Index, which follows the designer order. Users reordering
-                ' columns only changes DisplayIndex. An empty cell makes ToString throw, and the
-                ' catch handles it.
+                ' columns only changes DisplayIndex. An empty cell is sent as an empty string.
                 UserData.UserID = CInt(dgvCellCol.Item(0).Value.ToString)
-                UserData.Username = dgvCellCol.Item(1).Value.ToString()
-                UserData.DisplayName = dgvCellCol.Item(2).Value.ToString
-                UserData.FirstName = dgvCellCol.Item(3).Value.ToString
-                UserData.LastName = dgvCellCol.Item(4).Value.ToString
-                UserData.Email = dgvCellCol.Item(5).Value.ToString
+                UserData.Username = Convert.ToString(dgvCellCol.Item(1).Value)
+                UserData.DisplayName = Convert.ToString(dgvCellCol.Item(2).Value)
+                UserData.FirstName = Convert.ToString(dgvCellCol.Item(3).Value)
+                UserData.LastName = Convert.ToString(dgvCellCol.Item(4).Value)
+                UserData.Email = Convert.ToString(dgvCellCol.Item(5).Value)
 
                 ' Update the record...
                 IWeb.UpdateAUser(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked, UserData)

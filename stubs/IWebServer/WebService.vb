@@ -24,12 +24,15 @@ Public Interface WebServiceSoap
     Function UnEncryptData(ByVal EncryptedData As String, ByVal Key As String) As String
 End Interface
 
+''' <summary>
+''' A user as the service sends it: a field with no value is left out, as an ASMX service does.
+''' </summary>
 <DataContract(Namespace:="http://IWeb")>
 Public Class UserInfo
-    <DataMember> Public DisplayName As String
-    <DataMember> Public Email As String
-    <DataMember> Public FirstName As String
-    <DataMember> Public LastName As String
+    <DataMember(EmitDefaultValue:=False)> Public DisplayName As String
+    <DataMember(EmitDefaultValue:=False)> Public Email As String
+    <DataMember(EmitDefaultValue:=False)> Public FirstName As String
+    <DataMember(EmitDefaultValue:=False)> Public LastName As String
     <DataMember(EmitDefaultValue:=False)> Public Membership As UserMembership
     <DataMember> Public PortalID As Integer
     <DataMember> Public UserID As Integer
