@@ -118,6 +118,11 @@ Public Class IWebFormTests
         Using Window As IWeb_Form = OpenWindow("Basic")
             Window.btnPortals.PerformClick()
             Assert.Equal("0 [IWeb Site]" & vbCrLf & "1 [Shop]" & vbCrLf, Window.lblPortals.Text)
+
+            ' A website with no service replaces the list with the error.
+            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Window.btnPortals.PerformClick()
+            Assert.DoesNotContain("[Shop]", Window.lblPortals.Text)
         End Using
     End Sub
 

@@ -99,7 +99,7 @@ Public Class IWeb_Form
             Next
             lblPortals.Text = sPortalList.ToString()
         Catch ex As Exception
-            lblGetVersion.Text = ex.Message
+            lblPortals.Text = ex.Message
         End Try
     End Sub
     Private Sub btnCheckVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckVersion.Click
