@@ -75,7 +75,7 @@ Public Class IWebFormTests
     <Fact>
     Public Sub CheckVersionSaysTheServerIsCorrect()
         Using Window As IWeb_Form = OpenWindow("Basic")
-            Assert.Equal("The IWeb version on the server is correct", ClickAndReadMessageBox(Window.btnCheckVersion))
+            Assert.Equal("The IWeb version on the server is correct", ReadMessageBox(AddressOf Window.btnCheckVersion.PerformClick))
         End Using
         Assert.False(IWebVersion.CheckVersion(10101))
 
@@ -84,7 +84,7 @@ Public Class IWebFormTests
         IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = "http://localhost:1/DotNetNuke_IWeb/DesktopModules/IWeb/webservice.asmx"
         Try
             Using Window As IWeb_Form = OpenWindow("Basic")
-                Assert.DoesNotContain("The IWeb version", ClickAndReadMessageBox(Window.btnCheckVersion))
+                Assert.DoesNotContain("The IWeb version", ReadMessageBox(AddressOf Window.btnCheckVersion.PerformClick))
             End Using
         Finally
             IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = Address
@@ -92,9 +92,9 @@ Public Class IWebFormTests
     End Sub
 
     ''' <summary>
-    ''' Clicks the button and returns the text of the message box it shows, closing the box.
+    ''' Does what the user does and returns the text of the message box it shows, closing the box.
     ''' </summary>
-    Private Function ClickAndReadMessageBox(ByVal Button As Button) As String
+    Private Function ReadMessageBox(ByVal UserAction As Action) As String
         Dim Message As String = Nothing
         Dim Timer As New Timer With {.Interval = 100}
         AddHandler Timer.Tick, Sub()
@@ -108,7 +108,7 @@ Public Class IWebFormTests
                                    Next
                                End Sub
         Timer.Start()
-        Button.PerformClick()
+        UserAction()
         Timer.Dispose()
         Return Message
     End Function
@@ -156,6 +156,10 @@ Public Class IWebFormTests
             Assert.Equal(3, Window.DataGridView1.Rows.Count)
             Assert.Equal("Test", Window.DataGridView1.Rows(0).Cells(1).Value)
             Assert.Equal("test@example.com", Window.DataGridView1.Rows(0).Cells(5).Value)
+
+            ' A website with no service shows the error on this tab.
+            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Assert.False(String.IsNullOrEmpty(ReadMessageBox(AddressOf Window.btnGetUsers.PerformClick)))
         End Using
     End Sub
 
@@ -163,13 +167,14 @@ Public Class IWebFormTests
     Public Sub EditingACellUpdatesTheUser()
         Using Window As IWeb_Form = OpenWindow("Users")
             Window.btnGetUsers.PerformClick()
-            Window.DataGridView1.CurrentCell = Window.DataGridView1.Rows(2).Cells(2)
-            Window.DataGridView1.BeginEdit(True)
-            Window.DataGridView1.EditingControl.Text = "Johnny Smith"
-            Window.DataGridView1.EndEdit()
+            EditCell(Window, 2, 2, "Johnny Smith")
 
             Window.btnGetUsers.PerformClick()
             Assert.Equal("Johnny Smith", Window.DataGridView1.Rows(2).Cells(2).Value)
+
+            ' A failed update shows its error on this tab.
+            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Assert.False(String.IsNullOrEmpty(ReadMessageBox(Sub() EditCell(Window, 2, 2, "John Smith"))))
         End Using
 
         ' A user made with no display name can be edited too.
@@ -179,13 +184,20 @@ Public Class IWebFormTests
             Window.txtPassword.Text = "shop"
             Window.btnGetUsers.PerformClick()
             Dim Row As Integer = Window.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(1).Value) = "bare").Index
-            Window.DataGridView1.CurrentCell = Window.DataGridView1.Rows(Row).Cells(3)
-            Window.DataGridView1.BeginEdit(True)
-            Window.DataGridView1.EditingControl.Text = "Barry"
-            Window.DataGridView1.EndEdit()
+            EditCell(Window, Row, 3, "Barry")
 
             Window.btnGetUsers.PerformClick()
             Assert.Equal("Barry", Window.DataGridView1.Rows(Row).Cells(3).Value)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Types the text into the grid's cell, as a user edits it.
+    ''' </summary>
+    Private Sub EditCell(ByVal Window As IWeb_Form, ByVal Row As Integer, ByVal Column As Integer, ByVal Text As String)
+        Window.DataGridView1.CurrentCell = Window.DataGridView1.Rows(Row).Cells(Column)
+        Window.DataGridView1.BeginEdit(True)
+        Window.DataGridView1.EditingControl.Text = Text
+        Window.DataGridView1.EndEdit()
     End Sub
 End Class

@@ -125,7 +125,7 @@ Public Class IWeb_Form
             ' DataPropertyName.
             DataGridView1.DataSource = userlist
         Catch ex As Exception
-            lblGetVersion.Text = ex.Message
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub DataGridViewCellEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
@@ -152,7 +152,7 @@ Public Class IWeb_Form
                 ' Update the record...
                 IWeb.UpdateAUser(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked, UserData)
             Catch ex As Exception
-                TextBox2.Text = ex.Message
+                MessageBox.Show(ex.Message)
             End Try
         Else
             DataGridView1.Refresh()
