@@ -172,7 +172,9 @@ Public Class IWebFormTests
             Window.btnGetUsers.PerformClick()
             Assert.Equal("Johnny Smith", Window.DataGridView1.Rows(2).Cells(2).Value)
 
-            ' A failed update shows its error on this tab.
+            ' A refused or failed update shows on this tab.
+            Window.txtPassword.Text = "wrong"
+            Assert.Equal("The user was not updated", ReadMessageBox(Sub() EditCell(Window, 2, 2, "John Smith")))
             Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
             Assert.False(String.IsNullOrEmpty(ReadMessageBox(Sub() EditCell(Window, 2, 2, "John Smith"))))
         End Using

@@ -150,7 +150,9 @@ Public Class IWeb_Form
                 UserData.Email = Convert.ToString(dgvCellCol.Item(5).Value)
 
                 ' Update the record...
-                IWeb.UpdateAUser(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked, UserData)
+                If Not IWeb.UpdateAUser(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked, UserData) Then
+                    MessageBox.Show("The user was not updated")
+                End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
