@@ -172,6 +172,12 @@ Public Class IWebFormTests
             Window.btnGetUsers.PerformClick()
             Assert.Equal("Johnny Smith", Window.DataGridView1.Rows(2).Cells(2).Value)
 
+            ' Typing in the UserID cell does not point the row at another user.
+            EditCell(Window, 2, 0, "2")
+            EditCell(Window, 2, 2, "John Smith")
+            Window.btnGetUsers.PerformClick()
+            Assert.Equal("admin", Window.DataGridView1.Rows(1).Cells(1).Value)
+
             ' A refused or failed update shows on this tab.
             Window.txtPassword.Text = "wrong"
             Assert.Equal("The user was not updated", ReadMessageBox(Sub() EditCell(Window, 2, 2, "John Smith")))
@@ -194,12 +200,13 @@ Public Class IWebFormTests
     End Sub
 
     ''' <summary>
-    ''' Types the text into the grid's cell, as a user edits it.
+    ''' Types the text into the grid's cell, as a user edits it, if the cell can be edited.
     ''' </summary>
     Private Sub EditCell(ByVal Window As IWeb_Form, ByVal Row As Integer, ByVal Column As Integer, ByVal Text As String)
         Window.DataGridView1.CurrentCell = Window.DataGridView1.Rows(Row).Cells(Column)
-        Window.DataGridView1.BeginEdit(True)
-        Window.DataGridView1.EditingControl.Text = Text
-        Window.DataGridView1.EndEdit()
+        If Window.DataGridView1.BeginEdit(True) Then
+            Window.DataGridView1.EditingControl.Text = Text
+            Window.DataGridView1.EndEdit()
+        End If
     End Sub
 End Class

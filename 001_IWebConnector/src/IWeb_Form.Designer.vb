@@ -374,6 +374,7 @@ Partial Class IWeb_Form
         Me.UserIDDataGridViewTextBoxColumn.DataPropertyName = "UserID"
         Me.UserIDDataGridViewTextBoxColumn.HeaderText = "UserID"
         Me.UserIDDataGridViewTextBoxColumn.Name = "UserIDDataGridViewTextBoxColumn"
+        Me.UserIDDataGridViewTextBoxColumn.ReadOnly = True
         '
         'UsernameDataGridViewTextBoxColumn
         '

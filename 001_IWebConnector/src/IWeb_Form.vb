@@ -129,7 +129,7 @@ Public Class IWeb_Form
         End Try
     End Sub
     Private Sub DataGridViewCellEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        ' Column 0 holds the UserID that identifies the record, so editing it sends nothing.
+        ' Column 0 holds the UserID that identifies the record, so it is read-only and sends nothing.
         If e.ColumnIndex > 0 Then
             Try
                 IWeb.Url = WebserviceURL
