@@ -84,7 +84,9 @@ Public Class IWebFormTests
         IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = "http://localhost:1/DotNetNuke_IWeb/DesktopModules/IWeb/webservice.asmx"
         Try
             Using Window As IWeb_Form = OpenWindow("Basic")
-                Assert.DoesNotContain("The IWeb version", ReadMessageBox(AddressOf Window.btnCheckVersion.PerformClick))
+                Dim Message As String = ReadMessageBox(AddressOf Window.btnCheckVersion.PerformClick)
+                Assert.NotNull(Message)
+                Assert.DoesNotContain("The IWeb version", Message)
             End Using
         Finally
             IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = Address
