@@ -7,6 +7,10 @@ Imports IWeb_Connector
 <Collection("IWebServer")>
 Public Class IWebFormTests
     Private ReadOnly Server As IWebServerFixture
+    ''' <summary>
+    ''' A website where no service answers: port 1 of this machine.
+    ''' </summary>
+    Private Const NoService As String = "http://localhost:1/DotNetNuke_IWeb"
 
     Public Sub New(ByVal Server As IWebServerFixture)
         Me.Server = Server
@@ -44,7 +48,7 @@ Public Class IWebFormTests
             Assert.Equal("", Window.lblGetUserName.Text)
 
             ' A website with no service shows the error instead of ending the program.
-            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Window.txtWebsite.Text = NoService
             Window.btnGetUsername.PerformClick()
             Assert.NotEqual("", Window.lblGetUserName.Text)
         End Using
@@ -81,7 +85,7 @@ Public Class IWebFormTests
 
         ' With no service at the address in the settings, the message is the error.
         Dim Address As Object = IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService")
-        IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = "http://localhost:1/DotNetNuke_IWeb/DesktopModules/IWeb/webservice.asmx"
+        IWeb_Connector.My.MySettings.Default("IWeb_Connector_IWeb_WebService") = NoService & "/DesktopModules/IWeb/webservice.asmx"
         Try
             Using Window As IWeb_Form = OpenWindow("Basic")
                 Dim Message As String = ReadMessageBox(AddressOf Window.btnCheckVersion.PerformClick)
@@ -122,7 +126,7 @@ Public Class IWebFormTests
             Assert.Equal("0 [IWeb Site]" & vbCrLf & "1 [Shop]" & vbCrLf, Window.lblPortals.Text)
 
             ' A website with no service replaces the list with the error.
-            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Window.txtWebsite.Text = NoService
             Window.btnPortals.PerformClick()
             Assert.DoesNotContain("[Shop]", Window.lblPortals.Text)
         End Using
@@ -160,7 +164,7 @@ Public Class IWebFormTests
             Assert.Equal("test@example.com", Window.DataGridView1.Rows(0).Cells(5).Value)
 
             ' A website with no service shows the error on this tab.
-            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Window.txtWebsite.Text = NoService
             Assert.False(String.IsNullOrEmpty(ReadMessageBox(AddressOf Window.btnGetUsers.PerformClick)))
         End Using
     End Sub
@@ -183,7 +187,7 @@ Public Class IWebFormTests
             ' A refused or failed update shows on this tab.
             Window.txtPassword.Text = "wrong"
             Assert.Equal("The user was not updated", ReadMessageBox(Sub() EditCell(Window, 2, 2, "John Smith")))
-            Window.txtWebsite.Text = "http://localhost:1/DotNetNuke_IWeb"
+            Window.txtWebsite.Text = NoService
             Assert.False(String.IsNullOrEmpty(ReadMessageBox(Sub() EditCell(Window, 2, 2, "John Smith"))))
         End Using
 
