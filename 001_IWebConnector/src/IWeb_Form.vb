@@ -36,39 +36,31 @@ Public Class IWeb_Form
 #Region " Private Methods "
     Private Sub btnGetUsername_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetUsername.Click
         IWeb.Url = WebserviceURL
-        Dim Response As String = ""
         Try
-            Response = IWeb.GetUserName(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked)
-            lblGetUserName.Text = Response
+            lblGetUserName.Text = IWeb.GetUserName(CInt(txtPortal.Text), txtUsername.Text, Password, chkEncrypted.Checked)
         Catch ex As Exception
             lblGetUserName.Text = ex.Message
         End Try
     End Sub
 
     Private Sub btnEncrypt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEncrypt.Click
-        Dim response As String = ""
-
         IWeb.Url = WebserviceURL
         ' Make sure the url matches your url in your references
 
         Try
-            response = IWeb.EncryptData(TextBox1.Text, txtKey.Text)
-            TextBox2.Text = HttpUtility.UrlDecode(response)
+            TextBox2.Text = HttpUtility.UrlDecode(IWeb.EncryptData(TextBox1.Text, txtKey.Text))
         Catch ex As Exception
             TextBox2.Text = ex.Message
         End Try
     End Sub
     Private Sub btnUnEncrypt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUnEncrypt.Click
-        Dim response As String = ""
-
         IWeb.Url = WebserviceURL
         ' Make sure the url matches your url in your references
 
         Try
             ' The input is URL-encoded before sending, to match Password, because the Encrypt
             ' result shown in TextBox2 was URL-decoded.
-            response = IWeb.UnEncryptData(HttpUtility.UrlEncode(TextBox1.Text), txtKey.Text)
-            TextBox2.Text = HttpUtility.UrlDecode(response)
+            TextBox2.Text = HttpUtility.UrlDecode(IWeb.UnEncryptData(HttpUtility.UrlEncode(TextBox1.Text), txtKey.Text))
         Catch ex As Exception
             TextBox2.Text = ex.Message
         End Try
@@ -97,7 +89,7 @@ Public Class IWeb_Form
                 Dim sPortal As String = PortalID & " [" & PortalName & "]"
                 sPortalList &= sPortal & vbCrLf
             Next
-            lblPortals.Text = sPortalList.ToString()
+            lblPortals.Text = sPortalList
         Catch ex As Exception
             lblPortals.Text = ex.Message
         End Try
@@ -142,7 +134,7 @@ Public Class IWeb_Form
                 Dim UserData As New IWeb_Connector.IWeb.UserInfo
                 ' Cells are read by Index, which follows the designer order. Users reordering
                 ' columns only changes DisplayIndex. An empty cell is sent as an empty string.
-                UserData.UserID = CInt(dgvCellCol.Item(0).Value.ToString)
+                UserData.UserID = CInt(dgvCellCol.Item(0).Value)
                 UserData.Username = Convert.ToString(dgvCellCol.Item(1).Value)
                 UserData.DisplayName = Convert.ToString(dgvCellCol.Item(2).Value)
                 UserData.FirstName = Convert.ToString(dgvCellCol.Item(3).Value)
