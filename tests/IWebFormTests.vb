@@ -1,7 +1,5 @@
-Imports IWeb_Connector
-
 ''' <summary>
-''' The jobs of the IWeb Connector window, its boxes filled and its buttons clicked as a user
+''' What the IWeb Connector window does, its boxes filled and its buttons clicked as a user
 ''' would, against the stand-in IWeb web service.
 ''' </summary>
 <Collection("IWebServer")>

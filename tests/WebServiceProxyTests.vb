@@ -1,5 +1,3 @@
-Imports IWeb_Connector.IWeb
-
 ''' <summary>
 ''' The proxy's calls that no button of the window makes, against the stand-in IWeb web service.
 ''' </summary>

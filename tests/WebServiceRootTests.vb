@@ -1,5 +1,3 @@
-Imports ZalvoRa.IWebservice
-
 ''' <summary>
 ''' The ZalvoRa.IWebservice library's WebServiceRoot, its header set, against the stand-in.
 ''' </summary>
